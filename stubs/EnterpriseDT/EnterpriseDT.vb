@@ -43,7 +43,7 @@ Namespace EnterpriseDT.Net.Ftp
 
         Public Property ServerDirectory As String
             Get
-                Return Connected.GetWorkingDirectory()
+                Return ConnectedClient.GetWorkingDirectory()
             End Get
             Set(ByVal value As String)
                 ChangeWorkingDirectory(value)
@@ -59,16 +59,16 @@ Namespace EnterpriseDT.Net.Ftp
         End Sub
 
         Public Sub UploadFile(ByVal localPath As String, ByVal remoteFile As String)
-            Connected.UploadFile(localPath, remoteFile)
+            ConnectedClient.UploadFile(localPath, remoteFile)
         End Sub
 
         Public Sub Close()
-            Connected.Disconnect()
+            ConnectedClient.Disconnect()
             client = Nothing
         End Sub
 
         ' FluentFTP would connect again by itself; edtFTPnet refuses a call made while not connected.
-        Private ReadOnly Property Connected As FtpClient
+        Private ReadOnly Property ConnectedClient As FtpClient
             Get
                 If client Is Nothing OrElse Not client.IsConnected Then Throw New FTPException("The FTP client has not yet been connected to the server.", 0)
                 Return client
@@ -76,7 +76,7 @@ Namespace EnterpriseDT.Net.Ftp
         End Property
 
         Private Sub Execute(ByVal command As String)
-            Dim reply As FtpReply = Connected.Execute(command)
+            Dim reply As FtpReply = ConnectedClient.Execute(command)
             If Not reply.Success Then Throw New FTPException(reply.ErrorMessage, CInt(reply.Code))
         End Sub
     End Class

@@ -19,6 +19,7 @@ Public Class NightlyRunTests
     Private ReadOnly month As String = Date.Now.AddDays(-1).ToString("yyyy-MM")
     Private ReadOnly ftpRoot As String = Path.Combine(folder, "ftp")
     Private ReadOnly workFolder As String = Path.Combine(folder, "work")
+    Private ReadOnly logFile As String = Path.Combine(workFolder, "C:\WELTERIX_TEMP\ProcessLOG.txt")
     Private display As String
 
     Public Sub New()
@@ -70,7 +71,7 @@ Public Class NightlyRunTests
     Private Function RunProgram(ByVal data As String) As String()
         Dim program As Process = StartProgram(data)
         Assert.True(program.WaitForExit(60000), "BelleVo did not quit")
-        Return File.ReadAllLines(Path.Combine(workFolder, "C:\WELTERIX_TEMP\ProcessLOG.txt"))
+        Return File.ReadAllLines(logFile)
     End Function
 
     Private Function CuttingRow(ByVal day As String, ByVal west As String) As String
@@ -119,7 +120,7 @@ Public Class NightlyRunTests
         Assert.True(Start("xdotool", "search", "--sync", "--name", "^BelleVo$").WaitForExit(60000), "no message box")
         Start("xdotool", "key", "Return").WaitForExit()
         Assert.True(program.WaitForExit(60000), "BelleVo did not quit")
-        Dim log As String() = File.ReadAllLines(Path.Combine(workFolder, "C:\WELTERIX_TEMP\ProcessLOG.txt"))
+        Dim log As String() = File.ReadAllLines(logFile)
         Assert.DoesNotContain(log, Function(l) l.Contains("Upload XLS Completed."))
         Assert.EndsWith(" - All Process Completed.", log.Last())
         Assert.Empty(Directory.GetFiles(ftpRoot, "*", SearchOption.AllDirectories))
