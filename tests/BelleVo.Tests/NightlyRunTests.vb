@@ -16,7 +16,7 @@ Public Class NightlyRunTests
     Private ReadOnly started As New List(Of Process)
     Private ReadOnly folder As String = Directory.CreateTempSubdirectory("bellevo").FullName
     Private ReadOnly yesterday As String = Date.Now.AddDays(-1).ToString("yyyy-MM-dd")
-    Private ReadOnly month As String = Date.Now.AddDays(-1).ToString("yyyy-MM")
+    Private ReadOnly month As String = yesterday.Substring(0, 7)
     Private ReadOnly ftpRoot As String = Path.Combine(folder, "ftp")
     Private ReadOnly workFolder As String = Path.Combine(folder, "work")
     Private ReadOnly logFile As String = Path.Combine(workFolder, "C:\WELTERIX_TEMP\ProcessLOG.txt")
