@@ -5,8 +5,8 @@ Imports Encrpytion
 Public Class Form1
     Private Const TEMP_PATH As String = "C:\WELTERIX_TEMP\"
 
-    Private CFUser As String = "csmuser"
-    Private CFPasswd As String = "<db-password>"
+    Private CFUser As String = System.Configuration.ConfigurationManager.AppSettings("CFUser")
+    Private CFPasswd As String = System.Configuration.ConfigurationManager.AppSettings("CFPasswd")
 
     Private sqlconn_CSMW As New SqlConnection("packet size=4096;user id=" & CFUser & ";Password=" & CFPasswd & ";data source=sql-w.example;persist security info=False;initial catalog=AlviRex_WELLGROW")
     Private sqlconn_CSMI As New SqlConnection("packet size=4096;user id=" & CFUser & ";Password=" & CFPasswd & ";data source=sql-i.example;persist security info=False;initial catalog=AlviRex_BOI")
@@ -24,8 +24,8 @@ Public Class Form1
 
 
         Dim ftpconn As New FTPConnection
-        Dim sKey As String = "<encryption-key>"
-        Dim sVector As String = "<encryption-vector>"
+        Dim sKey As String = System.Configuration.ConfigurationManager.AppSettings("EncryptionKey")
+        Dim sVector As String = System.Configuration.ConfigurationManager.AppSettings("EncryptionVector")
 
         Dim oRijndaelProvider As New RijndaelEnhanced(sKey, sVector)
 

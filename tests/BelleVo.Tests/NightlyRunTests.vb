@@ -21,6 +21,7 @@ Public Class NightlyRunTests
     Private ReadOnly workFolder As String = Path.Combine(folder, "work")
     Private ReadOnly logFile As String = Path.Combine(workFolder, "C:\WELTERIX_TEMP\ProcessLOG.txt")
     Private display As String
+    Private exe As String = Path.Combine(Root, "src/bin/Debug/net48/BelleVo.exe")
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(ftpRoot, "CALLANIX"))
@@ -65,7 +66,7 @@ Public Class NightlyRunTests
         display = ":" & Start("Xvfb", "-displayfd", "1", "-nolisten", "tcp").StandardOutput.ReadLine()
         WaitForPort(1433)
         WaitForPort(21)
-        Return Start("mono", Path.Combine(Root, "src/bin/Debug/net48/BelleVo.exe"))
+        Return Start("mono", exe)
     End Function
 
     Private Function RunProgram(ByVal data As String) As String()
@@ -109,6 +110,23 @@ Public Class NightlyRunTests
 
         Assert.True(File.Exists(Uploaded()))
         Assert.DoesNotContain(log, Function(l) l.Contains("Create New Directory"))
+        Assert.Contains(log, Function(l) l.EndsWith(" - Upload XLS Completed."))
+    End Sub
+
+    <Fact>
+    Public Sub DecryptsTheFtpRowWithTheKeyAndVectorOfTheSettings()
+        Dim bin As String = Path.Combine(folder, "bin")
+        Directory.CreateDirectory(bin)
+        For Each built As String In Directory.GetFiles(Path.GetDirectoryName(exe))
+            File.Copy(built, Path.Combine(bin, Path.GetFileName(built)))
+        Next
+        exe = Path.Combine(bin, "BelleVo.exe")
+        File.WriteAllText(exe & ".config", File.ReadAllText(exe & ".config").Replace("&lt;encryption-key&gt;", "site key").Replace("&lt;encryption-vector&gt;", "site vector"))
+
+        ' ftpuser and ftppass, encrypted with the README's openssl command for that key and vector.
+        Dim log As String() = RunProgram("INSERT INTO CS_FTP VALUES ('www.ftpvendor.example', 'xlIIphpD3oqhdfNXliVEfQ==', 'fdHpkytTrApKzZ7DSmm4DQ==', '127.0.0.1');" & CuttingRow(yesterday, "W1"))
+
+        Assert.True(File.Exists(Uploaded()))
         Assert.Contains(log, Function(l) l.EndsWith(" - Upload XLS Completed."))
     End Sub
 
