@@ -121,6 +121,8 @@ Public Class Form1
                         FtpConnection1.CreateDirectory(TYPE_DATE.ToString)
                         FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE.ToString)
                         AddLog("Create New Directory = /CALLANIX" & "/" & TYPE_DATE.ToString)
+                    Else
+                        Throw
                     End If
                 End Try
             End If
