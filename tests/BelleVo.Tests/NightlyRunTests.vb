@@ -63,7 +63,8 @@ Public Class NightlyRunTests
         File.WriteAllText(dataFile, data)
         Start("dotnet", Path.Combine(Root, "stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll"), Path.Combine(Root, "sql/AlviRex_WELLGROW.sql"), dataFile)
         Start("/usr/bin/python3", "-m", "pyftpdlib", "-i", "127.0.0.1", "-p", "21", "-w", "-d", ftpRoot, "-u", "ftpuser", "-P", "ftppass")
-        display = ":" & Start("Xvfb", "-displayfd", "1", "-nolisten", "tcp").StandardOutput.ReadLine()
+        ' With -noreset the display does not reset when a client leaves; Mono could not open it during a reset.
+        display = ":" & Start("Xvfb", "-displayfd", "1", "-nolisten", "tcp", "-noreset").StandardOutput.ReadLine()
         WaitForPort(1433)
         WaitForPort(21)
         Return Start("mono", exe)
