@@ -110,26 +110,26 @@ Public Class Form1
 
             FtpConnection1.ServerDirectory = "/CALLANIX"
 
-            If FtpConnection1.ServerDirectory <> "/CALLANIX" & "/" & TYPE_DATE.ToString Then
+            If FtpConnection1.ServerDirectory <> "/CALLANIX" & "/" & TYPE_DATE Then
                 Try
-                    FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE.ToString)
+                    FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE)
                 Catch ftpex As EnterpriseDT.Net.Ftp.FTPException
                     ' Reply 550 is taken to mean the month folder is missing, so it is created
                     ' under /CALLANIX and then entered.
                     If ftpex.ReplyCode = 550 Then
                         FtpConnection1.ChangeWorkingDirectory("/CALLANIX")
-                        FtpConnection1.CreateDirectory(TYPE_DATE.ToString)
-                        FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE.ToString)
-                        AddLog("Create New Directory = /CALLANIX" & "/" & TYPE_DATE.ToString)
+                        FtpConnection1.CreateDirectory(TYPE_DATE)
+                        FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE)
+                        AddLog("Create New Directory = /CALLANIX" & "/" & TYPE_DATE)
                     Else
                         Throw
                     End If
                 End Try
             End If
 
-            FtpConnection1.UploadFile(TEMP_PATH & XLSFILENAME.ToString, XLSFILENAME.ToString)
+            FtpConnection1.UploadFile(TEMP_PATH & XLSFILENAME, XLSFILENAME)
             ' The local file is removed only after the upload returns.
-            IO.File.Delete(TEMP_PATH & XLSFILENAME.ToString)
+            IO.File.Delete(TEMP_PATH & XLSFILENAME)
 
             FtpConnection1.Close()
 
