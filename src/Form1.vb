@@ -73,7 +73,7 @@ Public Class Form1
         Dim PROCESS_DATE As String = DateTime.Now.AddDays(-1).ToString("yyyy-MM-dd", New System.Globalization.CultureInfo("en-US"))
         ' The month folder comes from the same day as the data, so a run on the 1st uploads into
         ' the previous month's folder.
-        Dim TYPE_DATE As String = DateTime.Now.AddDays(-1).ToString("yyyy-MM", New System.Globalization.CultureInfo("en-US"))
+        Dim PROCESS_MONTH As String = DateTime.Now.AddDays(-1).ToString("yyyy-MM", New System.Globalization.CultureInfo("en-US"))
         Dim XLSFILENAME As String = "CALLANIX" & PROCESS_DATE & ".xls"
 
         AddLog("Start Process CSMW on Date " & PROCESS_DATE)
@@ -110,17 +110,17 @@ Public Class Form1
 
             FtpConnection1.ServerDirectory = "/CALLANIX"
 
-            If FtpConnection1.ServerDirectory <> "/CALLANIX" & "/" & TYPE_DATE Then
+            If FtpConnection1.ServerDirectory <> "/CALLANIX" & "/" & PROCESS_MONTH Then
                 Try
-                    FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE)
+                    FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & PROCESS_MONTH)
                 Catch ftpex As EnterpriseDT.Net.Ftp.FTPException
                     ' Reply 550 is taken to mean the month folder is missing, so it is created
                     ' under /CALLANIX and then entered.
                     If ftpex.ReplyCode = 550 Then
                         FtpConnection1.ChangeWorkingDirectory("/CALLANIX")
-                        FtpConnection1.CreateDirectory(TYPE_DATE)
-                        FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & TYPE_DATE)
-                        AddLog("Create New Directory = /CALLANIX" & "/" & TYPE_DATE)
+                        FtpConnection1.CreateDirectory(PROCESS_MONTH)
+                        FtpConnection1.ChangeWorkingDirectory("/CALLANIX" & "/" & PROCESS_MONTH)
+                        AddLog("Create New Directory = /CALLANIX" & "/" & PROCESS_MONTH)
                     Else
                         Throw
                     End If
